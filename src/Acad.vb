@@ -65,21 +65,21 @@ Namespace CAD
 
 #Region "   CAD   "
         Private Const 默认图层 As String = "拉勾马凳"
-        Private acad As Object
+        Private CAD应用 As Object
 
         Private ReadOnly Property 文档 As Object
             Get
-                Return acad.ActiveDocument
+                Return CAD应用.ActiveDocument
             End Get
         End Property
 
         Public Function 连接CAD() As Boolean
             Try
-                acad = GetObject(, "AutoCAD.Application")
+                CAD应用 = GetObject(, "AutoCAD.Application")
             Catch
                 Try
-                    acad = CreateObject("AutoCAD.Application")
-                    acad.Visible = True
+                    CAD应用 = CreateObject("AutoCAD.Application")
+                    CAD应用.Visible = True
                 Catch
                     MsgBox("无法连接 AutoCAD！  ", , "连接提示")
                     Return False
@@ -120,7 +120,7 @@ Namespace CAD
         End Sub
 
         Public Sub 窗体小化()
-            acad.WindowState = 2 'acMin
+            CAD应用.WindowState = 2 'acMin
         End Sub
 
         Public Function 拾取文字(提示 As String, 颜色 As Integer) As String

@@ -21,7 +21,7 @@ Public Class AcadDocument
 End Class
 
 Public Class AcadLayer
-    Public Property Name As String
+    Friend Name As String
     Public Property Color As Integer = 7
 End Class
 
@@ -38,11 +38,11 @@ Public Class AcadEntity
     Friend 类型 As String
     Friend 点 As New List(Of Double) 'x,y 成对
     Private 颜色 As Integer = 256
+    Friend 图层 As String = AcadDocument.图纸.ActiveLayer.Name
+    Friend 字高 As Double
     Public Property ObjectName As String
-    Public Property Layer As String = AcadDocument.图纸.ActiveLayer.Name
     Public Property ConstantWidth As Double
     Public Property TextString As String
-    Public Property Height As Double
 
     Public Property Color As Integer
         Get
@@ -51,7 +51,7 @@ Public Class AcadEntity
         Set(值 As Integer)
             颜色 = 值
             Dim 坐标 = Enumerable.Range(0, 点.Count \ 2).Select(Function(i) 点(2 * i) & "," & 点(2 * i + 1))
-            Console.WriteLine(ObjectName & " 图层=" & Layer & " 颜色=" & 值 & " " & String.Join(" ", 坐标) & If(TextString Is Nothing, "", " """ & TextString & """"))
+            Console.WriteLine(ObjectName & " 图层=" & 图层 & " 颜色=" & 值 & " " & String.Join(" ", 坐标) & If(TextString Is Nothing, "", " """ & TextString & """"))
         End Set
     End Property
 
@@ -59,7 +59,7 @@ Public Class AcadEntity
     Friend Function 外框() As Double()
         Dim xs = Enumerable.Range(0, 点.Count \ 2).Select(Function(i) 点(2 * i)).ToList
         Dim ys = Enumerable.Range(0, 点.Count \ 2).Select(Function(i) 点(2 * i + 1)).ToList
-        If TextString IsNot Nothing Then xs.Add(xs(0) + Len(TextString) * Height) : ys.Add(ys(0) + Height)
+        If TextString IsNot Nothing Then xs.Add(xs(0) + Len(TextString) * 字高) : ys.Add(ys(0) + 字高)
         Return {xs.Min, ys.Min, xs.Max, ys.Max}
     End Function
 
@@ -103,7 +103,7 @@ Public Class AcadModelSpace
     Public Function AddText(文字 As String, 插入点 As Double(), 字高 As Double) As AcadEntity
         Dim 新 As AcadEntity = 加("AcDbText", "TEXT", {插入点(0), 插入点(1)})
         新.TextString = 文字
-        新.Height = 字高
+        新.字高 = 字高
         Return 新
     End Function
 End Class
