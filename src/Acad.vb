@@ -147,8 +147,9 @@ Namespace CAD
             Dim 选集 As Object = 文档.SelectionSets.Add("栏选" & Now.Ticks)
             选集.SelectByPolygon(4, 点.ToArray, New Short() {0}, New Object() {"TEXT,MTEXT"}) 'acSelectionSetFence
             For i As Integer = 0 To 选集.Count - 1
-                选集.Item(i).Color = 颜色
-                文字.Add(选集.Item(i).TextString)
+                Dim 实体 As Object = 选集.Item(i)
+                实体.Color = 颜色
+                文字.Add(实体.TextString)
             Next
             选集.Delete()
             Return 文字.ToArray
